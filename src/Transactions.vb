@@ -614,7 +614,7 @@ Public Class Transactions
                             objTramite.Directo = "02"
                         End If
 
-                        objTramite.CategoriaTesalia = utils.getValueCustomField(node, "categoratesalia")
+                        objTramite.CategoriaValraria = utils.getValueCustomField(node, "categoratesalia")
                         objTramite.ListaCargos = Tramite.obtener_cargos_de_embarque(node, objTramite.NombreUsuario, request.access_key)
 
                         'Obtener si el trámite esta listo para ser facturado
@@ -1266,7 +1266,7 @@ Public Class Transactions
                     reserva.RucAgenteDestino = utils.getValueNode(node, True, "DestinationAgent", "EntityID")
                     reserva.NombreAgenteDestino = utils.getValueNode(node, True, "DestinationAgent", "Name")
 
-                    reserva.CategoriaTesalia_reserva = utils.getValueCustomField(node, "categoratesalia")
+                    reserva.CategoriaValraria_reserva = utils.getValueCustomField(node, "categoratesalia")
 
                     reserva.CustomerService = utils.getValueCustomField(node, "customer_service")
                     reserva.Agilidad = utils.getValueCustomField(node, "agilidad")
