@@ -1,12 +1,10 @@
-Imports System.Configuration
-Imports System.Collections.Specialized
 Imports System.Data.Odbc
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
 ''' Helpers shared by the tests: reading and clearing the stand-in database, the stand-in SOAP
-''' service's data folder (MAGAYA_DATA) and a setting changed for one test.
+''' service's data folder (MAGAYA_DATA) and a configuration changed for one test.
 ''' </summary>
 Public Module Prueba
 
@@ -46,11 +44,14 @@ Public Module Prueba
     End Function
 
     ''' <summary>
-    ''' Sets an appSettings value in memory, as if the configuration file held it.
+    ''' Runs the action in an application domain whose configuration file has a text replaced.
     ''' </summary>
-    Public Sub FijarAjuste(clave As String, valor As String)
-        Dim ajustes As NameValueCollection = ConfigurationManager.AppSettings
-        GetType(NameObjectCollectionBase).GetProperty("IsReadOnly", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(ajustes, False)
-        ajustes.Set(clave, valor)
+    Public Sub ConOtraConfiguracion(antes As String, despues As String, accion As CrossAppDomainDelegate)
+        Dim archivo As String = Path.GetTempFileName()
+        File.WriteAllText(archivo, File.ReadAllText(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile).Replace(antes, despues))
+        Dim dominio As AppDomain = AppDomain.CreateDomain("configuracion", Nothing, New AppDomainSetup With {
+            .ApplicationBase = AppDomain.CurrentDomain.BaseDirectory, .ConfigurationFile = archivo})
+        dominio.DoCallBack(accion)
+        File.Delete(archivo)
     End Sub
 End Module
