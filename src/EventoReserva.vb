@@ -30,8 +30,8 @@ Public Class EventoReserva
     End Sub
 
     ''' <summary>
-    ''' Writes one event in its own connection and transaction. Returns 0 once committed, or 1 if no
-    ''' connection was opened.
+    ''' Writes one event in its own connection and transaction. Returns 0 once committed, the
+    ''' procedure's status when it reports an error, or 1 if no connection was opened or the write failed.
     ''' </summary>
     Public Function save()
         Dim conexion As New Conexion
@@ -45,7 +45,7 @@ Public Class EventoReserva
 
         connMagaya = conexion.iniciarConexion(params)
 
-        Dim objTransaccion As OdbcTransaction = connMagaya.BeginTransaction()
+        Dim objTransaccion As OdbcTransaction = connMagaya?.BeginTransaction()
 
         Try
             If (connMagaya) Is Nothing Then
@@ -80,6 +80,12 @@ Public Class EventoReserva
             End While
             objResultado.Close()
 
+            If band <> 0 Then
+                objTransaccion.Rollback()
+                utils.SysLog("Error en SP pa_ievento_magaya_dobr_reserva. Numero de reserva: " & numero_reserva & ". " & desMensaje, 2)
+                Return band
+            End If
+
             objTransaccion.Commit()
 
         Catch ex As Exception
@@ -87,7 +93,7 @@ Public Class EventoReserva
             Console.WriteLine(ex.Message)
             'Guardar el error en los logs
             objTransaccion.Rollback()
-            Return band
+            Return 1
         Finally
             ' Runs on every exit, including the early return, so the connection is always closed
             ' here.

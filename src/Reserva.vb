@@ -126,7 +126,7 @@ Public Class Reserva
 
         connMagaya = conexion.iniciarConexion(params)
 
-        Dim objTransaccion As OdbcTransaction = connMagaya.BeginTransaction()
+        Dim objTransaccion As OdbcTransaction = connMagaya?.BeginTransaction()
 
         Try
             utils.SysLog("Guardando Reserva. Guid: " & Me.Guid & " - Número: " & numero_reserva, 1)
@@ -204,6 +204,10 @@ Public Class Reserva
                         evento.save()
                     Next
                 End If
+            Else
+                objTransaccion.Rollback()
+                utils.SysLog("Error en SP pa_ireplica_magayadobr_reserva. Numero de reserva:" & numero_reserva & ". " & desMensaje, 2)
+                Return band
             End If
 
 
@@ -212,7 +216,7 @@ Public Class Reserva
         Catch ex As Exception
             objTransaccion.Rollback()
             utils.SysLog("Error en SP pa_ievento_magaya_dobr_reserva. Numero de reserva:" & numero_reserva & ". UID: " & ex.Message, 2)
-            Return band
+            Return 1
 
         Finally
             utils.SysLog("Fin Guardar Reserva en BD", 1)
@@ -319,7 +323,7 @@ Public Class Reserva
 
         connMagaya = conexion.iniciarConexion(params)
 
-        Dim objTransaccion As OdbcTransaction = connMagaya.BeginTransaction()
+        Dim objTransaccion As OdbcTransaction = connMagaya?.BeginTransaction()
 
         Try
             If (connMagaya) Is Nothing Then
