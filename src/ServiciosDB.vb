@@ -45,7 +45,7 @@ Public Class ServiciosDB
 
                     ' Each shipment gets its own transaction. A failed shipment rolls back only
                     ' its own work, and the loop moves on to the next one.
-                    Dim recordset As OdbcDataReader
+                    Dim recordset As OdbcDataReader = Nothing
                     Dim tranFacturas As OdbcTransaction
 
                     ' The transaction is begun outside the Try so both Catch blocks can roll it
@@ -215,7 +215,7 @@ Public Class ServiciosDB
                                         funciones.addBitacora(listaBitacora, tramite.Guid, tramite.Comision, "Error en SP SIS_REPLICACION_MAGAYA_WELNOFEN_SERVICIOS_COMISION: " & mensajeError, 1, idTramite, numError)
                                     Else
                                         funciones.SysLog("Comision, " & mensajeError, 1)
-                                        funciones.addBitacora(listaBitacora, idTramite, tramite.Comision, "Comision Guardado Correctamente", 0, idTramite, 0)
+                                        funciones.addBitacora(listaBitacora, tramite.Guid, tramite.Comision, "Comision Guardado Correctamente", 0, idTramite, 0)
                                     End If
                                 End If
 
@@ -287,6 +287,8 @@ Public Class ServiciosDB
                                         Catch ex As Exception
                                             funciones.SysLog("Error general al procesar servicio: " & cargo.codProducto & ". Cod Tramite BD: " & idTramite & ". " & ex.Message, 2)
                                             funciones.addBitacora(listaBitacora, tramite.Guid, tramite.NumEmbarque, "Error general al procesar servicio: " & ex.Message, 1, idTramite, 0)
+                                        Finally
+                                            recordset.Close()
                                         End Try
 
                                     Next
@@ -295,7 +297,7 @@ Public Class ServiciosDB
 
                             Else
                                 funciones.SysLog("Tramite de Servicio Facturado: " & idTramiteFacturado & ". Cod Tramite BD: " & idTramite & ". " & mensajeError, 2)
-                                funciones.addBitacora(listaBitacora, idTramiteFacturado, " Tramite de Servicio Facturado: " & mensajeError, 1, idTramite, idTramite, 0)
+                                funciones.addBitacora(listaBitacora, tramite.Guid, tramite.NumEmbarque, " Tramite de Servicio Facturado: " & mensajeError, 1, idTramite, 0)
                             End If
 
                             '3 Creamos las observaciones
@@ -354,6 +356,8 @@ Public Class ServiciosDB
                                     Catch ex As Exception
                                         funciones.SysLog("Error general al procesar observación: " & observacion.Nombre & ". Cod Tramite BD: " & idTramite & ". " & ex.Message, 2)
                                         funciones.addBitacora(listaBitacora, tramite.Guid, tramite.NumEmbarque, "Error general al procesar observación: " & ex.Message, 1, idTramite, 0)
+                                    Finally
+                                        recordset.Close()
                                     End Try
                                 Next
 
@@ -447,6 +451,8 @@ Public Class ServiciosDB
                                     Catch ex As Exception
                                         funciones.SysLog("Error general al procesar costo: " & costo.descProducto & ". Cod Tramite BD: " & idTramite & ". " & ex.Message, 2)
                                         funciones.addBitacora(listaBitacora, tramite.Guid, tramite.NumEmbarque, "Error general al procesar costo: " & ex.Message, 1, idTramite, 0)
+                                    Finally
+                                        recordset.Close()
                                     End Try
                                 Next
 
@@ -465,7 +471,8 @@ Public Class ServiciosDB
 
                         ' Undoes the header and every child row written so far for this shipment.
                         ' The audit entry carries no ERP id, because the header's id is not kept
-                        ' at this level.
+                        ' at this level. A reader left open would make the rollback fail.
+                        If recordset IsNot Nothing Then recordset.Close()
                         tranFacturas.Rollback()
 
                         funciones.SysLog("Error odbc al procesar tramite: " & tramite.NumEmbarque & ". UID: " & tramite.Guid & ". " & ex.Errors(0).Message, 2)
@@ -473,6 +480,7 @@ Public Class ServiciosDB
 
                     Catch ex As Exception
 
+                        If recordset IsNot Nothing Then recordset.Close()
                         tranFacturas.Rollback()
 
                         funciones.SysLog("Error general al procesar tramite: " & tramite.NumEmbarque & ". UID: " & tramite.Guid & ". " & ex.Message, 2)
@@ -697,7 +705,7 @@ Public Class ServiciosDB
                 'Barremos las cotizaciones 
                 For Each cotizacion As Cotizacion In listaCotizacion
 
-                    Dim recordset As OdbcDataReader
+                    Dim recordset As OdbcDataReader = Nothing
                     Dim tran As OdbcTransaction
 
                     ' Begun outside the Try so both Catch blocks can roll it back. If it throws,
@@ -844,6 +852,8 @@ Public Class ServiciosDB
                                     Catch ex As Exception
                                         funciones.SysLog("Error general al procesar evento: " & id_cotizacion & ". Cod Tramite BD: " & id_cotizacion & ". " & ex.Message, 2)
                                         funciones.addBitacora(listaBitacora, cotizacion.Guid, cotizacion.Numero, "Error general al procesar evento: " & ex.Message, 1, id_cotizacion, 0)
+                                    Finally
+                                        recordset.Close()
                                     End Try
                                 Next
 
@@ -857,6 +867,7 @@ Public Class ServiciosDB
 
                     Catch ex As OdbcException
 
+                        If recordset IsNot Nothing Then recordset.Close()
                         tran.Rollback()
 
                         funciones.SysLog("Error odbc al procesar tramite: " & cotizacion.Numero & ". UID: " & cotizacion.Guid & ". " & ex.Errors(0).Message, 2)
@@ -864,6 +875,7 @@ Public Class ServiciosDB
 
                     Catch ex As Exception
 
+                        If recordset IsNot Nothing Then recordset.Close()
                         tran.Rollback()
 
                         funciones.SysLog("Error general al procesar tramite: " & cotizacion.Numero & ". UID: " & cotizacion.Guid & ". " & ex.Message, 2)
