@@ -476,7 +476,7 @@ Public Class Transactions
                     Dim NumEmbarque As String = utils.getValueNode(node, True, "Number")
                     ' A parent node that does not pass this test produces no Tramite. It still
                     ' sets the cost state that later House nodes pick up.
-                    If modelEmbarque = "House" Or NumEmbarque.Substring(5, 2) = "BL" Or NumEmbarque.Substring(5, 3) = "AWB" Then
+                    If modelEmbarque = "House" Or Mid(NumEmbarque, 6, 2) = "BL" Or Mid(NumEmbarque, 6, 3) = "AWB" Then
 
                         utils.SysLog("Obteniendo info de UID: " & node.getAttribute("GUID"), 1)
 
@@ -1270,7 +1270,7 @@ Public Class Transactions
 
                     reserva.CustomerService = utils.getValueCustomField(node, "customer_service")
                     reserva.Agilidad = utils.getValueCustomField(node, "agilidad")
-                    reserva.Comunicacion = utils.getValueCustomField(node, "comunicacio")
+                    reserva.Comunicacion = utils.getValueCustomField(node, "comunicacion")
                     reserva.Resolucion = utils.getValueCustomField(node, "resolucion")
 
                 Next
