@@ -2,8 +2,8 @@ Public Class Main
 
     ''' <summary>
     ''' Replicates new, modified and deleted shipments, quotations and bookings logged between the
-    ''' two dates, using one session key for all three. It always returns True; errors appear only
-    ''' as level-2 log entries.
+    ''' two dates, using one session key for all three. It always returns True; errors appear as
+    ''' level-2 log entries, and a step that fails keeps the last run from being recorded.
     ''' </summary>
     Public Function procesar(fechaIni As DateTime, fechaFin As DateTime, esManual As Boolean) As Boolean
         Dim util As Utils = New Utils
@@ -32,13 +32,14 @@ Public Class Main
             ' nothing is replicated and the last run is not recorded.
             access_key = transaction.StartSession(parametros)
             If access_key > 0 Then
-                procesarTramites(start_date, end_date, parametros, access_key)
-                procesarCotizacion(start_date, end_date, parametros, access_key)
-                procesarReserva(start_date, end_date, parametros, access_key)
-                ' Each procesar* method catches and logs its own errors and always returns True,
-                ' so the last run is recorded whenever a session was opened, even if a step logged
-                ' a failure. The value stored is the requested fechaFin, not the current time.
-                util.write_last_run(fechaFin)
+                ' Each procesar* method catches and logs its own errors and returns False when one
+                ' stopped it. And runs all three steps; the last run is recorded only when none
+                ' failed. The value stored is the requested fechaFin, not the current time.
+                If procesarTramites(start_date, end_date, parametros, access_key) And
+                   procesarCotizacion(start_date, end_date, parametros, access_key) And
+                   procesarReserva(start_date, end_date, parametros, access_key) Then
+                    util.write_last_run(fechaFin)
+                End If
             End If
         Catch ex As Exception
             util.SysLog("Error en método Main.procesar: " + ex.Message, 2)
@@ -114,6 +115,7 @@ Public Class Main
 
         Catch ex As Exception
             util.SysLog("Error en método Main.procesarTramites: " + ex.Message, 2)
+            Return False
         End Try
 
         util.SysLog("Fin Proceso Replicar Embarques", 1)
@@ -170,6 +172,7 @@ Public Class Main
 
         Catch ex As Exception
             util.SysLog("Error en método Main.procesarCotizaciones: " + ex.Message, 2)
+            Return False
         End Try
 
         util.SysLog("Fin Proceso Replicar Cotizaciones", 1)
@@ -249,6 +252,7 @@ Public Class Main
 
         Catch ex As Exception
             util.SysLog("Error en método Main.procesarReserva: " + ex.Message, 2)
+            Return False
         End Try
 
         util.SysLog("Fin Proceso Replicar Reserva", 1)
