@@ -60,11 +60,11 @@ Public Class Form1
 
 
     Private Sub ExecuteQuotation()
-        Button1.Enabled = False
+        Button2.Enabled = False
         Dim Main As New Main
         Main.procesarEstatusCotizacion(DateTimePicker1.Text, DateTimePicker2.Text)
         MsgBox("Proceso Finalizado Cotizacion")
-        Button1.Enabled = True
+        Button2.Enabled = True
     End Sub
 
 
@@ -73,11 +73,11 @@ Public Class Form1
     End Sub
 
     Private Sub ExecuteReserva()
-        Button1.Enabled = False
+        Button3.Enabled = False
         Dim Main As New Main
         Main.procesarEstatusReserva(DateTimePicker1.Text, DateTimePicker2.Text)
         MsgBox("Estatus Finalizado Reserva")
-        Button1.Enabled = True
+        Button3.Enabled = True
     End Sub
 
 End Class

@@ -44,7 +44,7 @@ Public Class Utils
                 Dim Funcion As String = stMsg.GetFrame(1).GetMethod().Name()
                 TipoLogText = " [ERROR]{" & Clase & "." & Funcion & "} "
             End If
-            sw.WriteLine(DateTime.Now.ToString("dd/MM/yyyy") & " " & DateTime.Now.ToString("hh:mm:ss") & TipoLogText & TextLogP)
+            sw.WriteLine(DateTime.Now.ToString("dd/MM/yyyy") & " " & DateTime.Now.ToString("HH:mm:ss") & TipoLogText & TextLogP)
         End Using
         Return False
     End Function
