@@ -32,6 +32,17 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub procesar_replica_un_house_de_numero_corto()
+        Dim original = CambiarTransaccion("6f1c2a40-0003-4c1e-9a10-000000000003", "<Number>H-000401-26</Number>", "<Number>H-401</Number>")
+        Try
+            Procesar()
+        Finally
+            File.WriteAllText(Path.Combine(Datos, "6f1c2a40-0003-4c1e-9a10-000000000003.xml"), original)
+        End Try
+        Assert.Equal(1L, Sql("SELECT COUNT(*) FROM tramite WHERE numero_magaya = ?", "H-401"))
+    End Sub
+
+    <Fact>
     Public Sub procesar_replica_la_cotizacion_con_sus_eventos()
         Procesar()
         Dim id = Sql("SELECT id FROM cotizacion WHERE guid_magaya = ?", Cotizacion)
@@ -45,6 +56,7 @@ Public Class JobTests
         Procesar()
         Assert.Equal("A", Sql("SELECT categoriaValraria_reserva FROM reserva WHERE guid = ?", Reserva))
         Assert.Equal("FOB", Sql("SELECT codigo_incoterms FROM reserva WHERE guid = ?", Reserva))
+        Assert.Equal("Buena", Sql("SELECT comunicacion FROM reserva WHERE guid = ?", Reserva))
         Assert.Equal("Reserva confirmada", Sql("SELECT nombre FROM evento_reserva WHERE id_reserva = ?", "BK-000201"))
         Assert.Equal("CLI-0001", Sql("SELECT id_cliente FROM tramite_seguro WHERE guid_reserva = ?", Reserva))
     End Sub

@@ -29,12 +29,25 @@ Public Class ServiciosDBTests
         Assert.Equal(1500.5D, CDec(Sql("SELECT precio FROM servicio WHERE id_tramite = ?", id)))
         Assert.Equal("Zarpe", Sql("SELECT nombre FROM observacion WHERE id_tramite = ?", id))
         Assert.Equal("Manejo", Sql("SELECT desc_producto FROM costo WHERE id_tramite = ?", id))
-        Assert.Equal(4L, Sql("SELECT COUNT(*) FROM bitacora WHERE guid_magaya = ? AND bit_error = 0", "SH-T1"))
+        Assert.Equal(5L, Sql("SELECT COUNT(*) FROM bitacora WHERE guid_magaya = ? AND bit_error = 0", "SH-T1"))
 
+        Sql("UPDATE tramite SET id_facturado = 77 WHERE id = ?", id)
         servicios.ingresaTramites(New List(Of Tramite) From {Embarque("H-0001-B")}, parametros)
+        Assert.Equal(1L, Sql("SELECT COUNT(*) FROM bitacora WHERE guid_magaya = ? AND mensaje_error LIKE ?", "SH-T1", "%Facturado%"))
         Assert.Equal(1L, Sql("SELECT COUNT(*) FROM tramite"))
         Assert.Equal("H-0001-B", Sql("SELECT numero_magaya FROM tramite WHERE id = ?", id))
         Assert.Equal(1L, Sql("SELECT COUNT(*) FROM costo WHERE id_tramite = ?", id))
+    End Sub
+
+    <Fact>
+    Public Sub un_error_sin_id_no_detiene_el_resto_del_lote()
+        Dim sinGuid As Tramite = Embarque("H-0000")
+        sinGuid.Guid = ""
+        servicios.ingresaTramites(New List(Of Tramite) From {sinGuid, Embarque("H-0001")}, parametros)
+        Assert.Equal("H-0001", Sql("SELECT numero_magaya FROM tramite WHERE guid_magaya = ?", "SH-T1"))
+        servicios.guardarCotizaciones(New List(Of Cotizacion) From {New Cotizacion With {.Guid = "", .TipoTransaccion = "I"},
+            New Cotizacion With {.Guid = "QT-T1", .Numero = "QT-1", .TipoTransaccion = "I", .Fecha = #12/1/2026#}}, parametros)
+        Assert.Equal("QT-1", Sql("SELECT numero_magaya FROM cotizacion WHERE guid_magaya = ?", "QT-T1"))
     End Sub
 
     <Fact>
@@ -76,5 +89,23 @@ Public Class ServiciosDBTests
         Assert.Equal(0, New Reserva With {.Guid = "BK-T2", .numero_reserva = "BK-2", .rucCliente = "0000000000001", .aplicaSeguro = "S"}.save())
         Assert.Equal(1L, Sql("SELECT COUNT(*) FROM reserva"))
         Assert.Equal(0L, Sql("SELECT COUNT(*) FROM tramite_seguro"))
+    End Sub
+
+    <Fact>
+    Public Sub reserva_o_evento_rechazados_por_el_procedimiento_no_se_dan_por_guardados()
+        Assert.Equal(1, New Reserva With {.Guid = "", .numero_reserva = "BK-3"}.save())
+        Assert.Equal(1, New EventoReserva(#12/1/2026#, "Confirmada").save())
+        Assert.Equal(0L, Sql("SELECT COUNT(*) FROM evento_reserva"))
+    End Sub
+
+    <Fact>
+    Public Sub sin_conexion_a_la_bd_la_reserva_y_sus_eventos_devuelven_error()
+        ConOtraConfiguracion("key=""passSqlServer"" value=""welnofen""", "key=""passSqlServer"" value=""errada""", AddressOf GuardarSinBd)
+    End Sub
+
+    Private Shared Sub GuardarSinBd()
+        Assert.Equal(1, New Reserva With {.Guid = "BK-T3", .numero_reserva = "BK-3"}.save())
+        Assert.Equal(1, New EventoReserva(#12/1/2026#, "Confirmada").save())
+        Assert.False(Reserva.anular(New Transaccion With {.Guid = "BK-T3", .Fecha = #12/2/2026#}))
     End Sub
 End Class
