@@ -229,7 +229,7 @@ Public Class Main
                 End If
             Next
 
-            ' Each booking saves itself one at a time. A failure stops the loop, and bookings
+            ' Each booking saves itself one at a time. An exception stops the loop, and bookings
             ' already saved stay saved.
             For Each reserva_insert As Reserva In lista_reserva_insertados
                 reserva_insert.save()
