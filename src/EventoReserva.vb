@@ -31,7 +31,8 @@ Public Class EventoReserva
 
     ''' <summary>
     ''' Writes one event in its own connection and transaction. Returns 0 once committed, the
-    ''' procedure's status when it reports an error, or 1 if no connection was opened or the write failed.
+    ''' procedure's status when it reports an error, or 1 if no connection was opened or the write
+    ''' failed.
     ''' </summary>
     Public Function save()
         Dim conexion As New Conexion

@@ -33,8 +33,8 @@ Public Class Main
             access_key = transaction.StartSession(parametros)
             If access_key > 0 Then
                 ' Each procesar* method catches and logs its own errors and returns False when one
-                ' stopped it. And runs all three steps; the last run is recorded only when none
-                ' failed. The value stored is the requested fechaFin, not the current time.
+                ' stopped it. And (not AndAlso) still runs all three steps; the last run is recorded
+                ' only when none failed. The value stored is the requested fechaFin, not the current time.
                 If procesarTramites(start_date, end_date, parametros, access_key) And
                    procesarCotizacion(start_date, end_date, parametros, access_key) And
                    procesarReserva(start_date, end_date, parametros, access_key) Then
