@@ -8,46 +8,6 @@ Imports System.Xml.Serialization
 Namespace MagayaWS
 
 
-    <System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
-     System.ServiceModel.MessageContractAttribute(WrapperName:="GetItemFromVINResponse", WrapperNamespace:="urn:CSSoapService", IsWrapped:=true)>  _
-    Partial Public Class GetItemFromVINResponse
-
-        '''<remarks/>
-        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="", Order:=0)>  _
-        Public [return] As api_session_error
-
-        '''<remarks/>
-        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="", Order:=1)>  _
-        Public item_xml As String
-
-        ''' <summary>
-        ''' WCF fills this reply from the wrapper element "GetItemFromVINResponse" in
-        ''' urn:CSSoapService. Until then every field keeps its default value. The child elements
-        ''' take the field names unqualified, because the body members set Namespace to an empty
-        ''' string.
-        ''' </summary>
-        Public Sub New()
-            MyBase.New
-        End Sub
-
-        ''' <summary>
-        ''' The argument order follows the Order values on the fields: [return] is 0 and item_xml is
-        ''' 1. The wire order comes from Order, not from this list, so reordering the parameters
-        ''' alone changes nothing on the wire.
-        ''' </summary>
-        Public Sub New(ByVal [return] As api_session_error, ByVal item_xml As String)
-            MyBase.New
-            ' Me. is required because the parameter has the same name as the field; without it the
-            ' parameter would be assigned to itself and the field would stay at its default. The
-            ' brackets are needed because Return is a Visual Basic keyword.
-            Me.[return] = [return]
-            ' No Name is given on the body member, so the field name itself is the element name.
-            ' Renaming item_xml would change the XML and stop the reply from matching.
-            Me.item_xml = item_xml
-        End Sub
-    End Class
-
     '''<remarks/>
     <System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _

@@ -1057,4 +1057,47 @@ Namespace MagayaWS
         End Sub
     End Class
     
+    ''' <summary>
+    ''' Because IsWrapped is true, the body members travel inside a single element. That element is
+    ''' named by WrapperName and sits in the urn:CSSoapService namespace, while the members
+    ''' themselves are unqualified (Namespace ""). Both the wrapper name and the empty member
+    ''' namespace must match the service's message. DebuggerStepThroughAttribute makes the debugger
+    ''' step over these constructors instead of into them.
+    ''' </summary>
+    <System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+     System.ServiceModel.MessageContractAttribute(WrapperName:="GetTransRangeByDateJSResponse", WrapperNamespace:="urn:CSSoapService", IsWrapped:=true)>  _
+    Public Class GetTransRangeByDateJSResponse
+        
+        ''' <summary>
+        ''' The brackets escape the Visual Basic keyword Return, and the element on the wire is
+        ''' still named "return". Order 0 puts it ahead of trans_list_xml in the body. Changing the
+        ''' Order values or the Namespace changes which elements the formatter expects, so responses
+        ''' no longer match this contract.
+        ''' </summary>
+        <System.ServiceModel.MessageBodyMemberAttribute(Namespace:="", Order:=0)> _
+        Public [return] As api_session_error
+        
+        ''' <summary>
+        ''' This field holds an XML document as a plain String. It is carried as escaped text inside
+        ''' the SOAP body, so it arrives unparsed and the caller must load it as XML separately.
+        ''' </summary>
+        <System.ServiceModel.MessageBodyMemberAttribute(Namespace:="", Order:=1)> _
+        Public trans_list_xml As String
+        
+        ''' <summary>
+        ''' The parameterless constructor lets the message formatter create an instance before it
+        ''' fills the fields from a received message. It must stay public and parameterless.
+        ''' </summary>
+        Public Sub New()
+            MyBase.New
+        End Sub
+        
+        Public Sub New(ByVal [return] As api_session_error, ByVal trans_list_xml As String)
+            MyBase.New
+            Me.[return] = [return]
+            Me.trans_list_xml = trans_list_xml
+        End Sub
+    End Class
+    
 End Namespace
