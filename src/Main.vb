@@ -183,7 +183,6 @@ Public Class Main
     Public Function procesarReserva(ByVal start_date As String, ByVal end_date As String, ByVal parametros As Parametros, ByVal access_key As Integer) As Boolean
         Dim trans As Transactions = New Transactions
         Dim util As Utils = New Utils
-        Dim servicios_db As ServiciosDB = New ServiciosDB
 
         Dim Inserted As Integer = 1
         Dim Updated As Integer = 4
@@ -197,8 +196,6 @@ Public Class Main
         Dim lista_transacciones_eliminados As New List(Of ApiTramitesWelnofen.Transaccion)
         Dim lista_reserva_insertados As New List(Of ApiTramitesWelnofen.Reserva)
         Dim lista_reserva_actualizados As New List(Of ApiTramitesWelnofen.Reserva)
-        Dim lista_coti As New List(Of Cotizacion)
-        Dim lista_transacciones_eliminado_Cotizaciones As New List(Of ApiTramitesWelnofen.Transaccion)
 
         util.SysLog("Inicia Proceso Replicar Reserva", 1)
 
@@ -360,7 +357,6 @@ Public Class Main
         Dim quotationReq As New MagayaWS.GetTransactionRequest
         Dim quotationResp As New MagayaWS.GetTransactionStatusResponse
         Dim magayaerror As New MagayaWS.api_session_error
-        Dim xmlDocument_status As New System.Xml.XmlDocument
         Dim strQuotationStatus As String = Nothing
         Dim util As New Utils
         quotationReq.access_key = access_key 'Codigo de Acceso recibido en la funcion StartSession del WS
@@ -394,7 +390,6 @@ Public Class Main
         Dim bookingReq As New MagayaWS.GetTransactionRequest
         Dim bookingResp As New MagayaWS.GetTransactionStatusResponse
         Dim magayaerror As New MagayaWS.api_session_error
-        Dim xmlDocument_status As New System.Xml.XmlDocument
         Dim strBookingStatus As String = Nothing
         Dim util As New Utils
 
@@ -421,19 +416,10 @@ Public Class Main
     End Function
 
     Public Function obtenerEstatusCotizacion(ByVal start_date As String, ByVal end_date As String, ByVal parametros As Parametros, ByVal access_key As Integer) As Boolean
-        Dim trans As Transactions = New Transactions
         Dim util As Utils = New Utils
         Dim servicios_db As ServiciosDB = New ServiciosDB
 
-        Dim Inserted As Integer = 1
-        Dim Updated As Integer = 4
-        Dim Tipo As String = "QT"
-        Dim ScrollID As Integer = 0
-        Dim Select_By As Integer = &H400
-
-        Dim lista_transacciones_nuevos As New List(Of ApiTramitesWelnofen.Transaccion)
         Dim lista_cotizacion_actualizar As New List(Of ApiTramitesWelnofen.Cotizacion)
-        Dim magayaerror As New MagayaWS.api_session_error
         Dim strQuotationStatus As String = ""
         Dim quotationReq As New MagayaWS.GetTransactionRequest
         quotationReq.access_key = access_key 'Codigo de Acceso recibido en la funcion StartSession del WS
@@ -479,19 +465,10 @@ Public Class Main
     End Function
 
     Public Function obtenerEstatusReserva(ByVal start_date As String, ByVal end_date As String, ByVal parametros As Parametros, ByVal access_key As Integer) As Boolean
-        Dim trans As Transactions = New Transactions
         Dim util As Utils = New Utils
         Dim servicios_db As ServiciosDB = New ServiciosDB
 
-        Dim Inserted As Integer = 1
-        Dim Updated As Integer = 4
-        Dim Tipo As String = "BK"
-        Dim ScrollID As Integer = 0
-        Dim Select_By As Integer = &H400
-
-        Dim lista_transacciones_nuevos As New List(Of ApiTramitesWelnofen.Transaccion)
         Dim lista_reserva_actualizar As New List(Of ApiTramitesWelnofen.Reserva)
-        Dim magayaerror As New MagayaWS.api_session_error
         Dim strReservaStatus As String = ""
         Dim reservaReq As New MagayaWS.GetTransactionRequest
         reservaReq.access_key = access_key 'Codigo de Acceso recibido en la funcion StartSession del WS

@@ -20,7 +20,6 @@ Public Class ServiciosDB
         Dim conexionDB As New Conexion
 
         Dim conBD As OdbcConnection = Nothing
-        Dim resultadoBD As String = ""
         Dim funciones As New Utils
 
         Dim listaBitacora As New List(Of Bitacora)
@@ -525,7 +524,6 @@ Public Class ServiciosDB
         Dim conexionDB As New Conexion
 
         Dim conBD As OdbcConnection = Nothing
-        Dim resultadoBD As String = ""
         Dim funciones As New Utils
 
         Dim listaBitacora As New List(Of Bitacora)
@@ -684,7 +682,6 @@ Public Class ServiciosDB
         Dim conexionDB As New Conexion
 
         Dim conBD As OdbcConnection = Nothing
-        Dim resultadoBD As String = ""
         Dim funciones As New Utils
 
         Dim listaBitacora As New List(Of Bitacora)
@@ -915,7 +912,6 @@ Public Class ServiciosDB
         Dim conexionDB As New Conexion
 
         Dim conBD As OdbcConnection = Nothing
-        Dim resultadoBD As String = ""
         Dim funciones As New Utils
 
         Dim listaBitacora As New List(Of Bitacora)
@@ -1026,7 +1022,6 @@ Public Class ServiciosDB
         Dim conexionDB As New Conexion
 
         Dim conBD As OdbcConnection = Nothing
-        Dim resultadoBD As String = ""
         Dim funciones As New Utils
 
         Dim listaBitacora As New List(Of Bitacora)
@@ -1134,7 +1129,6 @@ Public Class ServiciosDB
         Dim conexionDB As New Conexion
 
         Dim conBD As OdbcConnection = Nothing
-        Dim resultadoBD As String = ""
         Dim funciones As New Utils
 
         Dim listaBitacora As New List(Of Bitacora)
@@ -1229,7 +1223,6 @@ Public Class ServiciosDB
         Dim conexionDB As New Conexion
 
         Dim conBD As OdbcConnection = Nothing
-        Dim resultadoBD As String = ""
         Dim funciones As New Utils
 
         Dim listaBitacora As New List(Of Bitacora)
@@ -1316,7 +1309,6 @@ Public Class ServiciosDB
         Dim conexionDB As New Conexion
 
         Dim conBD As OdbcConnection = Nothing
-        Dim resultadoBD As String = ""
         Dim funciones As New Utils
 
         Dim listaBitacora As New List(Of Bitacora)

@@ -993,10 +993,7 @@ Public Class Transactions
 
                     If Not ObjCharges Is Nothing Then
 
-                        Dim ListaCargos As New List(Of Cotizacion)
-                        Dim contadorCargos As Integer = 1
                         Dim decimalGasto As Decimal = 0
-                        Dim decimalBalance As Decimal = 0
 
 
                         For Each itemCharge In ObjCharges

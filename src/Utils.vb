@@ -471,8 +471,6 @@ Public Class Utils
     ''' Overwrites the file with a single line. Always returns False.
     ''' </summary>
     Public Function write_last_run(lastRun As DateTime) As Boolean
-        Dim lastRunText As String = ""
-        Dim stMsg As New StackTrace()
         Using sw As IO.StreamWriter = New IO.StreamWriter(Application.StartupPath + "\" + LastRunFile, False)
             ' The "/" is the current culture's date separator, as in the ParseExact below, so
             ' writing and reading must run under the same culture. HH is the 24-hour clock.
