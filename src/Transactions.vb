@@ -440,7 +440,7 @@ Public Class Transactions
         Dim costoEmbarque As Decimal = 0
         Dim lista_costos As New List(Of Cargo)
         Dim lista_costos_hijos As New List(Of Cargo)
-        Dim moduloCosto As Boolean = False
+        Dim modificaPadre As Boolean = False
 
         request.access_key = access_key
         request.type = "SH"
@@ -467,7 +467,7 @@ Public Class Transactions
                     If modelEmbarque = "Master" Or modelEmbarque = "Straight" Then
 
                         costoEmbarque = utils.getExpenseParent(node, lista_costos_hijos)
-                        moduloCosto = True
+                        modificaPadre = True
                         lista_costos = Tramite.obtener_costos_de_embarque(node, request.access_key)
 
                     End If
@@ -484,7 +484,7 @@ Public Class Transactions
 
                         objTramite.Gasto = costoEmbarque
                         objTramite.ListaCostos = lista_costos
-                        objTramite.ModificaPadre = moduloCosto
+                        objTramite.ModificaPadre = modificaPadre
                         objTramite.NumeroBlguiaMaster = utils.getValueNode(node, True, "MasterWayBillNumber")
 
                         objTramite.Guid = node.getAttribute("GUID")
@@ -998,11 +998,10 @@ Public Class Transactions
 
                         For Each itemCharge In ObjCharges
 
-                            Dim charge As New Cotizacion
-                            charge.TipoCargoXCuenta = utils.getValueNode(itemCharge, True, "ChargeDefinition", "AccountDefinition", "Type")
+                            Dim tipoCargoXCuenta As String = utils.getValueNode(itemCharge, True, "ChargeDefinition", "AccountDefinition", "Type")
                             ' Only charges whose account type is CostOfGoodsSold add to Gasto.
                             ' Charges without an amount are skipped.
-                            If charge.TipoCargoXCuenta = "CostOfGoodsSold" Then
+                            If tipoCargoXCuenta = "CostOfGoodsSold" Then
 
                                 Dim cantidadGasto As String = utils.getValueNode(itemCharge, True, "Amount")
                                 Dim cultureInfo1 = New CultureInfo("en-US")
@@ -1056,12 +1055,12 @@ Public Class Transactions
                     cotizacion.SoporteBackup = utils.getValueCustomField(node, "soporte_backup")
 
 
-                    'Buscar el GUID del proveedor
+                    'Buscar el nombre del proveedor
                     Dim objListaCargos = utils.getValueNode(node, False, "Charges")
 
                     If Not objListaCargos Is Nothing Then
 
-                        Dim GuidProveedor As String = ""
+                        Dim NombreProveedor As String = ""
 
                         For Each itemCargo In objListaCargos
 
@@ -1069,14 +1068,14 @@ Public Class Transactions
                             ' If several PROFIT lines exist, the last one wins. The value
                             ' stored is the entity's Name.
                             If Code = "PROFIT" Then
-                                GuidProveedor = utils.getValueNode(itemCargo, True, "Entity", "Name")
+                                NombreProveedor = utils.getValueNode(itemCargo, True, "Entity", "Name")
                             End If
 
                         Next
 
                         ' Proveedor is "" when charges exist but none is PROFIT. It stays at
                         ' its default when there is no Charges node.
-                        cotizacion.Proveedor = GuidProveedor
+                        cotizacion.Proveedor = NombreProveedor
 
                     End If
 
@@ -1120,7 +1119,7 @@ Public Class Transactions
         Dim lstTagName As XmlNodeList
         Dim utils As New Utils
         ' The nested quotation fetch always uses flag 1, not the caller's flags.
-        Dim flags_bplus As Integer = 1
+        Dim flags_cotizacion As Integer = 1
 
         request.access_key = access_key
         request.type = "BK"
@@ -1250,7 +1249,7 @@ Public Class Transactions
                     ' This makes one more service call. Incoterm is inherited only when that
                     ' call returns a quotation.
                     If Not reserva.guid_cotizacion Is Nothing Then
-                        reserva.Cotizacion = Me.GetQuotation(access_key, flags_bplus, reserva.guid_cotizacion)
+                        reserva.Cotizacion = Me.GetQuotation(access_key, flags_cotizacion, reserva.guid_cotizacion)
                         If Not reserva.Cotizacion Is Nothing Then
                             reserva.incoterm = reserva.Cotizacion.Incoterm
                         End If

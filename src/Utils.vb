@@ -170,12 +170,12 @@ Public Class Utils
     Public Function agregaTramites(ByRef tramiteList As List(Of Tramite), tramitesUidActual As List(Of Tramite)) As Boolean
         Dim ind As Boolean = False
         For Each tramiteActual In tramitesUidActual
-            For Each Tramitee In tramiteList
-                If Tramitee.Guid = tramiteActual.Guid Then
-                    Tramitee.Fecha = tramiteActual.Fecha
+            For Each tramiteExistente In tramiteList
+                If tramiteExistente.Guid = tramiteActual.Guid Then
+                    tramiteExistente.Fecha = tramiteActual.Fecha
                     If tramiteActual.ModificaPadre Then
-                        Tramitee.ListaCostos = tramiteActual.ListaCostos
-                        Tramitee.Gasto = tramiteActual.Gasto
+                        tramiteExistente.ListaCostos = tramiteActual.ListaCostos
+                        tramiteExistente.Gasto = tramiteActual.Gasto
                     End If
                     ind = True
                     Exit For
@@ -196,9 +196,9 @@ Public Class Utils
     Public Function agregaCotizaciones(ByRef cotizacionList As List(Of Cotizacion), cotizacionActual As Cotizacion) As Boolean
         Dim ind As Boolean = False
         If cotizacionActual IsNot Nothing AndAlso cotizacionActual.Guid IsNot Nothing Then
-            For Each cotizacionn In cotizacionList
-                If cotizacionn.Guid = cotizacionActual.Guid Then
-                    cotizacionn.Fecha = cotizacionActual.Fecha
+            For Each cotizacionExistente In cotizacionList
+                If cotizacionExistente.Guid = cotizacionActual.Guid Then
+                    cotizacionExistente.Fecha = cotizacionActual.Fecha
                     ind = True
                     Exit For
                 End If
