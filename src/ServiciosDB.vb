@@ -45,12 +45,12 @@ Public Class ServiciosDB
                     ' Each shipment gets its own transaction. A failed shipment rolls back only
                     ' its own work, and the loop moves on to the next one.
                     Dim recordset As OdbcDataReader = Nothing
-                    Dim tranFacturas As OdbcTransaction
+                    Dim tranTramite As OdbcTransaction
 
                     ' The transaction is begun outside the Try so both Catch blocks can roll it
                     ' back. If BeginTransaction itself throws, the outer Catch takes it and the
                     ' remaining shipments are skipped.
-                    tranFacturas = conBD.BeginTransaction
+                    tranTramite = conBD.BeginTransaction
 
                     Try
                         funciones.SysLog("Embarque a guardar en BD - GUID: " & tramite.Guid & " Tipo Transaccion: " & IIf(tramite.TipoTransaccion = "I", "Ingreso", "Actualización"), 1)
@@ -130,7 +130,7 @@ Public Class ServiciosDB
                         ' A command on a connection with a pending local transaction must be given
                         ' that transaction, or ODBC refuses to run it. Every command in this loop
                         ' sets it.
-                        recorderInsertTramite.Transaction = tranFacturas
+                        recorderInsertTramite.Transaction = tranTramite
 
                         recordset = recorderInsertTramite.ExecuteReader
 
@@ -167,7 +167,7 @@ Public Class ServiciosDB
                             ' Rolled back here instead of thrown, so the Catch blocks are not
                             ' reached. The failure is recorded once, with the procedure's own
                             ' error number.
-                            tranFacturas.Rollback()
+                            tranTramite.Rollback()
                             funciones.SysLog("Error en SP SIS_REPLICACION_MAGAYA_WELNOFEN: " & tramite.NumEmbarque & ". UID: " & tramite.Guid & ". " & mensajeError, 2)
                             funciones.addBitacora(listaBitacora, tramite.Guid, tramite.NumEmbarque, "Error en SP SIS_REPLICACION_MAGAYA_WELNOFEN. Tipo Trans: " & IIf(tramite.TipoTransaccion = "I", "Ingreso", "Actualización") & ". " & mensajeError, 1, "", numError)
                         Else
@@ -194,7 +194,7 @@ Public Class ServiciosDB
                                     recorderInsertComision.Parameters.AddWithValue("@id_tramite", idTramite)
                                     recorderInsertComision.Parameters.AddWithValue("@comision", tramite.Comision)
                                     recorderInsertComision.Parameters.AddWithValue("@coloader_cliente", tramite.RucAgenteCarga)
-                                    recorderInsertComision.Transaction = tranFacturas
+                                    recorderInsertComision.Transaction = tranTramite
 
                                     recordset = recorderInsertComision.ExecuteReader
 
@@ -258,7 +258,7 @@ Public Class ServiciosDB
                                             recorderInsertCargo.Parameters.AddWithValue("@id_pc", cargo.idPc)
                                             recorderInsertCargo.Parameters.AddWithValue("@bit_iva", cargo.flag_iva)
 
-                                            recorderInsertCargo.Transaction = tranFacturas
+                                            recorderInsertCargo.Transaction = tranTramite
 
                                             recordset = recorderInsertCargo.ExecuteReader
 
@@ -327,7 +327,7 @@ Public Class ServiciosDB
                                         recorderInsertServicio.Parameters.AddWithValue("@id_pc", observacion.IdPc)
                                         recorderInsertServicio.Parameters.AddWithValue("@incluir_seguimiento", observacion.IncluirSeguimiento)
 
-                                        recorderInsertServicio.Transaction = tranFacturas
+                                        recorderInsertServicio.Transaction = tranTramite
 
                                         recordset = recorderInsertServicio.ExecuteReader
 
@@ -384,7 +384,7 @@ Public Class ServiciosDB
                                 recorderDeleteCostos.CommandType = CommandType.StoredProcedure
                                 recorderDeleteCostos.Connection = conBD
                                 recorderDeleteCostos.Parameters.AddWithValue("@id_tramite", idTramite)
-                                recorderDeleteCostos.Transaction = tranFacturas
+                                recorderDeleteCostos.Transaction = tranTramite
 
                                 ' The logged total is whatever row count the driver reports, and
                                 ' it may be -1 when the driver reports none.
@@ -422,7 +422,7 @@ Public Class ServiciosDB
                                         recorderInsertCosto.Parameters.AddWithValue("@bit_transmision", costo.transmision)
                                         recorderInsertCosto.Parameters.AddWithValue("@aplicar_a", costo.aplicar_a)
 
-                                        recorderInsertCosto.Transaction = tranFacturas
+                                        recorderInsertCosto.Transaction = tranTramite
 
                                         recordset = recorderInsertCosto.ExecuteReader
 
@@ -460,7 +460,7 @@ Public Class ServiciosDB
                             ' Commit is reached whenever the header succeeded, whatever happened
                             ' in the child steps. Their individual failures appear only as audit
                             ' entries.
-                            tranFacturas.Commit()
+                            tranTramite.Commit()
 
                         End If
 
@@ -472,7 +472,7 @@ Public Class ServiciosDB
                         ' The audit entry carries no ERP id, because the header's id is not kept
                         ' at this level. A reader left open would make the rollback fail.
                         If recordset IsNot Nothing Then recordset.Close()
-                        tranFacturas.Rollback()
+                        tranTramite.Rollback()
 
                         funciones.SysLog("Error odbc al procesar tramite: " & tramite.NumEmbarque & ". UID: " & tramite.Guid & ". " & ex.Errors(0).Message, 2)
                         funciones.addBitacora(listaBitacora, tramite.Guid, tramite.NumEmbarque, "Error odbc al procesar tramite: " & ex.Errors(0).Message, 1, "", 0)
@@ -480,7 +480,7 @@ Public Class ServiciosDB
                     Catch ex As Exception
 
                         If recordset IsNot Nothing Then recordset.Close()
-                        tranFacturas.Rollback()
+                        tranTramite.Rollback()
 
                         funciones.SysLog("Error general al procesar tramite: " & tramite.NumEmbarque & ". UID: " & tramite.Guid & ". " & ex.Message, 2)
                         funciones.addBitacora(listaBitacora, tramite.Guid, tramite.NumEmbarque, "Error general al procesar tramite: " & ex.Message, 1, "", 0)
@@ -633,25 +633,25 @@ Public Class ServiciosDB
 
                     Try
 
-                        Dim recorderInsertBitaora As OdbcCommand
-                        recorderInsertBitaora = New OdbcCommand("{CALL SIS_REPLICACION_MAGAYA_WELNOFEN_CREAR_BITACORA(?,?,?,?,?,?,?)}")
-                        recorderInsertBitaora.CommandType = CommandType.StoredProcedure
-                        recorderInsertBitaora.Connection = con
+                        Dim recorderInsertBitacora As OdbcCommand
+                        recorderInsertBitacora = New OdbcCommand("{CALL SIS_REPLICACION_MAGAYA_WELNOFEN_CREAR_BITACORA(?,?,?,?,?,?,?)}")
+                        recorderInsertBitacora.CommandType = CommandType.StoredProcedure
+                        recorderInsertBitacora.Connection = con
 
 
                         ' Any field equal to Nothing is sent as DBNull. In Visual Basic that
                         ' includes an empty string and, for a numeric field, zero.
-                        recorderInsertBitaora.Parameters.AddWithValue("@id_tramite", IIf(bit.IdTramite = Nothing, DBNull.Value, bit.IdTramite))
-                        recorderInsertBitaora.Parameters.AddWithValue("@numero_magaya", bit.NumMagaya)
-                        recorderInsertBitaora.Parameters.AddWithValue("@guid_magaya", bit.UidMagaya)
-                        recorderInsertBitaora.Parameters.AddWithValue("@mensaje_exito", IIf(bit.MensajeExito = Nothing, DBNull.Value, bit.MensajeExito))
-                        recorderInsertBitaora.Parameters.AddWithValue("@bit_error", bit.EsError)
-                        recorderInsertBitaora.Parameters.AddWithValue("@numero_error", IIf(bit.NumError = Nothing, DBNull.Value, bit.NumError))
-                        recorderInsertBitaora.Parameters.AddWithValue("@mensaje_error", IIf(bit.MensajeError = Nothing, DBNull.Value, bit.MensajeError))
+                        recorderInsertBitacora.Parameters.AddWithValue("@id_tramite", IIf(bit.IdTramite = Nothing, DBNull.Value, bit.IdTramite))
+                        recorderInsertBitacora.Parameters.AddWithValue("@numero_magaya", bit.NumMagaya)
+                        recorderInsertBitacora.Parameters.AddWithValue("@guid_magaya", bit.UidMagaya)
+                        recorderInsertBitacora.Parameters.AddWithValue("@mensaje_exito", IIf(bit.MensajeExito = Nothing, DBNull.Value, bit.MensajeExito))
+                        recorderInsertBitacora.Parameters.AddWithValue("@bit_error", bit.EsError)
+                        recorderInsertBitacora.Parameters.AddWithValue("@numero_error", IIf(bit.NumError = Nothing, DBNull.Value, bit.NumError))
+                        recorderInsertBitacora.Parameters.AddWithValue("@mensaje_error", IIf(bit.MensajeError = Nothing, DBNull.Value, bit.MensajeError))
 
                         ' Nothing is read back from this procedure, so only an exception counts as
                         ' a failure.
-                        recorderInsertBitaora.ExecuteNonQuery()
+                        recorderInsertBitacora.ExecuteNonQuery()
 
                     Catch ex As OdbcException
                         funciones.SysLog("Error odbc al guardar bitacora: . UID: " & bit.UidMagaya & ". " & ex.Errors(0).Message, 2)
@@ -939,18 +939,18 @@ Public Class ServiciosDB
                     Try
                         funciones.SysLog("Cotizacion estatus a guardar en BD - GUID: " & cotizacion.Guid, 1)
 
-                        Dim recorderInsertCotizacion As OdbcCommand
-                        recorderInsertCotizacion = New OdbcCommand("{CALL SIS_REPLICACION_MAGAYA_WELNOFEN_ACTUALIZAR_ESTATUS_COTIZACION(?,?)}")
+                        Dim recorderUpdateCotizacion As OdbcCommand
+                        recorderUpdateCotizacion = New OdbcCommand("{CALL SIS_REPLICACION_MAGAYA_WELNOFEN_ACTUALIZAR_ESTATUS_COTIZACION(?,?)}")
 
-                        recorderInsertCotizacion.CommandType = CommandType.StoredProcedure
-                        recorderInsertCotizacion.Connection = conBD
-                        recorderInsertCotizacion.Parameters.AddWithValue("@guid_magaya", cotizacion.Guid)
-                        recorderInsertCotizacion.Parameters.AddWithValue("@estado", cotizacion.Estado)
+                        recorderUpdateCotizacion.CommandType = CommandType.StoredProcedure
+                        recorderUpdateCotizacion.Connection = conBD
+                        recorderUpdateCotizacion.Parameters.AddWithValue("@guid_magaya", cotizacion.Guid)
+                        recorderUpdateCotizacion.Parameters.AddWithValue("@estado", cotizacion.Estado)
 
-                        recorderInsertCotizacion.Transaction = tran
+                        recorderUpdateCotizacion.Transaction = tran
 
                         Dim recordset As OdbcDataReader
-                        recordset = recorderInsertCotizacion.ExecuteReader
+                        recordset = recorderUpdateCotizacion.ExecuteReader
 
                         ' A procedure that returns no row counts as a failure and is rolled back.
                         Dim numError As Integer = 1
@@ -1049,18 +1049,18 @@ Public Class ServiciosDB
                     Try
                         funciones.SysLog("Cotizacion estatus a guardar en BD - GUID: " & reserva.Guid, 1)
 
-                        Dim recorderInsertReserva As OdbcCommand
-                        recorderInsertReserva = New OdbcCommand("{CALL SIS_REPLICACION_MAGAYA_WELNOFEN_ACTUALIZAR_ESTATUS_RESERVA(?,?)}")
+                        Dim recorderUpdateReserva As OdbcCommand
+                        recorderUpdateReserva = New OdbcCommand("{CALL SIS_REPLICACION_MAGAYA_WELNOFEN_ACTUALIZAR_ESTATUS_RESERVA(?,?)}")
 
-                        recorderInsertReserva.CommandType = CommandType.StoredProcedure
-                        recorderInsertReserva.Connection = conBD
-                        recorderInsertReserva.Parameters.AddWithValue("@guid_magaya", reserva.Guid)
-                        recorderInsertReserva.Parameters.AddWithValue("@estado", reserva.estado)
+                        recorderUpdateReserva.CommandType = CommandType.StoredProcedure
+                        recorderUpdateReserva.Connection = conBD
+                        recorderUpdateReserva.Parameters.AddWithValue("@guid_magaya", reserva.Guid)
+                        recorderUpdateReserva.Parameters.AddWithValue("@estado", reserva.estado)
 
-                        recorderInsertReserva.Transaction = tran
+                        recorderUpdateReserva.Transaction = tran
 
                         Dim recordset As OdbcDataReader
-                        recordset = recorderInsertReserva.ExecuteReader
+                        recordset = recorderUpdateReserva.ExecuteReader
 
                         Dim numError As Integer = 1
                         Dim mensajeError As String = ""
@@ -1161,31 +1161,31 @@ Public Class ServiciosDB
                         recorderDeleteCotizacion.Parameters.AddWithValue("@guid_magaya", transaccion.Guid)
                         recorderDeleteCotizacion.Parameters.AddWithValue("@fecha", IIf(transaccion.Fecha = Nothing, DBNull.Value, transaccion.Fecha))
 
-                        Dim recordsetDeleteTramite As OdbcDataReader
-                        recordsetDeleteTramite = recorderDeleteCotizacion.ExecuteReader
+                        Dim recordsetDeleteCotizacion As OdbcDataReader
+                        recordsetDeleteCotizacion = recorderDeleteCotizacion.ExecuteReader
 
-                        ' A procedure that returns no row counts as a failure, with idTramite left
+                        ' A procedure that returns no row counts as a failure, with idCotizacion left
                         ' as Nothing.
                         Dim numError As Integer = 1
                         Dim mensajeError As String = ""
-                        Dim idTramite As String = Nothing
+                        Dim idCotizacion As String = Nothing
 
-                        While recordsetDeleteTramite.Read()
-                            numError = recordsetDeleteTramite.GetInt32(0)
-                            mensajeError = recordsetDeleteTramite.GetString(1)
-                            idTramite = recordsetDeleteTramite.GetString(2)
+                        While recordsetDeleteCotizacion.Read()
+                            numError = recordsetDeleteCotizacion.GetInt32(0)
+                            mensajeError = recordsetDeleteCotizacion.GetString(1)
+                            idCotizacion = recordsetDeleteCotizacion.GetString(2)
 
                         End While
 
-                        recordsetDeleteTramite.Close()
+                        recordsetDeleteCotizacion.Close()
 
                         If numError > 0 Then
 
-                            funciones.SysLog("Error en SP SIS_REPLICACION_MAGAYA_WELNOFEN_ANULAR_COTIZACION, Trámite : " & idTramite & ". GIUD: " & transaccion.Guid & ". " & mensajeError, 2)
-                            funciones.addBitacora(listaBitacora, transaccion.Guid, idTramite, "Error en SP SIS_REPLICACION_MAGAYA_WELNOFEN_ANULAR_COTIZACION: " & mensajeError, 1, idTramite, numError)
+                            funciones.SysLog("Error en SP SIS_REPLICACION_MAGAYA_WELNOFEN_ANULAR_COTIZACION, Trámite : " & idCotizacion & ". GIUD: " & transaccion.Guid & ". " & mensajeError, 2)
+                            funciones.addBitacora(listaBitacora, transaccion.Guid, idCotizacion, "Error en SP SIS_REPLICACION_MAGAYA_WELNOFEN_ANULAR_COTIZACION: " & mensajeError, 1, idCotizacion, numError)
                         Else
                             funciones.SysLog("Cotizacion anulado correctamente", 1)
-                            funciones.addBitacora(listaBitacora, transaccion.Guid, idTramite, "Cotizacion Anulada Correctamente", 0, idTramite, 0)
+                            funciones.addBitacora(listaBitacora, transaccion.Guid, idCotizacion, "Cotizacion Anulada Correctamente", 0, idCotizacion, 0)
 
                         End If
                     Catch ex As OdbcException
@@ -1246,8 +1246,8 @@ Public Class ServiciosDB
                     recorderCotizacionesEstatus.CommandType = CommandType.StoredProcedure
                     recorderCotizacionesEstatus.Connection = conBD
 
-                    Dim recordsetDeleteTramite As OdbcDataReader
-                    recordsetDeleteTramite = recorderCotizacionesEstatus.ExecuteReader
+                    Dim recordsetCotizacionesEstatus As OdbcDataReader
+                    recordsetCotizacionesEstatus = recorderCotizacionesEstatus.ExecuteReader
 
                     ' Only the last row's error number decides the audit outcome. Example: with
                     ' three rows carrying errors 0, 2 and 0, all three ids are returned and the
@@ -1255,27 +1255,27 @@ Public Class ServiciosDB
                     ' the list is empty.
                     Dim numError As Integer = 1
                     Dim mensajeError As String = ""
-                    Dim idTramite As String = Nothing
+                    Dim guidCotizacion As String = Nothing
 
                     ' A null column 2 throws and stops the read. The ids added before it are still
                     ' returned.
-                    While recordsetDeleteTramite.Read()
-                        numError = recordsetDeleteTramite.GetInt32(0)
-                        mensajeError = recordsetDeleteTramite.GetString(1)
-                        idTramite = recordsetDeleteTramite.GetString(2)
-                        listaCotizaciones.Add(idTramite)
+                    While recordsetCotizacionesEstatus.Read()
+                        numError = recordsetCotizacionesEstatus.GetInt32(0)
+                        mensajeError = recordsetCotizacionesEstatus.GetString(1)
+                        guidCotizacion = recordsetCotizacionesEstatus.GetString(2)
+                        listaCotizaciones.Add(guidCotizacion)
 
                     End While
 
-                    recordsetDeleteTramite.Close()
+                    recordsetCotizacionesEstatus.Close()
 
                     If numError > 0 Then
 
                         funciones.SysLog("Error en SP SIS_REPLICACION_MAGAYA_WELNOFEN_COTIZACION_ESTATUS_BD, Cotizacion : " & ". GIUD: " & ". " & mensajeError, 2)
-                        funciones.addBitacora(listaBitacora, "", idTramite, "Error en SP SIS_REPLICACION_MAGAYA_WELNOFEN_COTIZACION_ESTATUS_BD: " & mensajeError, 1, idTramite, numError)
+                        funciones.addBitacora(listaBitacora, "", guidCotizacion, "Error en SP SIS_REPLICACION_MAGAYA_WELNOFEN_COTIZACION_ESTATUS_BD: " & mensajeError, 1, guidCotizacion, numError)
                     Else
                         funciones.SysLog("Cotizacion estatus correctamente", 1)
-                        funciones.addBitacora(listaBitacora, "", idTramite, "Cotizacion Estatus Correctamente", 0, idTramite, 0)
+                        funciones.addBitacora(listaBitacora, "", guidCotizacion, "Cotizacion Estatus Correctamente", 0, guidCotizacion, 0)
 
                     End If
                 Catch ex As OdbcException
@@ -1332,31 +1332,31 @@ Public Class ServiciosDB
                     recorderReservasEstatus.CommandType = CommandType.StoredProcedure
                     recorderReservasEstatus.Connection = conBD
 
-                    Dim recordsetDeleteTramite As OdbcDataReader
-                    recordsetDeleteTramite = recorderReservasEstatus.ExecuteReader
+                    Dim recordsetReservasEstatus As OdbcDataReader
+                    recordsetReservasEstatus = recorderReservasEstatus.ExecuteReader
 
                     Dim numError As Integer = 1
                     Dim mensajeError As String = ""
-                    Dim idTramite As String = Nothing
+                    Dim guidReserva As String = Nothing
 
-                    While recordsetDeleteTramite.Read()
-                        numError = recordsetDeleteTramite.GetInt32(0)
-                        mensajeError = recordsetDeleteTramite.GetString(1)
-                        idTramite = recordsetDeleteTramite.GetString(2)
-                        listaReservas.Add(idTramite)
+                    While recordsetReservasEstatus.Read()
+                        numError = recordsetReservasEstatus.GetInt32(0)
+                        mensajeError = recordsetReservasEstatus.GetString(1)
+                        guidReserva = recordsetReservasEstatus.GetString(2)
+                        listaReservas.Add(guidReserva)
                     End While
 
-                    recordsetDeleteTramite.Close()
+                    recordsetReservasEstatus.Close()
 
                     ' The outcome is decided by the last row read. With no rows, it is recorded as
                     ' error 1 and the returned list is empty.
                     If numError > 0 Then
 
                         funciones.SysLog("Error en SP SIS_REPLICACION_MAGAYA_WELNOFEN_RESERVACION_ESTATUS_BD, Reserva : . GIUD: . " & mensajeError, 2)
-                        funciones.addBitacora(listaBitacora, "", idTramite, "Error en SP SIS_REPLICACION_MAGAYA_WELNOFEN_RESERVACION_ESTATUS_BD: " & mensajeError, 1, idTramite, numError)
+                        funciones.addBitacora(listaBitacora, "", guidReserva, "Error en SP SIS_REPLICACION_MAGAYA_WELNOFEN_RESERVACION_ESTATUS_BD: " & mensajeError, 1, guidReserva, numError)
                     Else
                         funciones.SysLog("Reserva estatus correctamente", 1)
-                        funciones.addBitacora(listaBitacora, "", idTramite, "Reserva Estatus Correctamente", 0, idTramite, 0)
+                        funciones.addBitacora(listaBitacora, "", guidReserva, "Reserva Estatus Correctamente", 0, guidReserva, 0)
 
                     End If
                 Catch ex As OdbcException
